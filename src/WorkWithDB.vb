@@ -408,6 +408,37 @@ Module WorkWithDB
     End Function
     '------------------------------------------------------------------------------------------------
     Public Sub ClassiferEdit(ByVal sCode As String, ByVal sDesc As String)
+        ' Процедура записи описания sDesc в строку кода sCode классификатора:
+        ' "253" - таблица 25, CODE "3xxx"; "253452" - таблица 25, CODE "3452"
+        Dim cls, sRow, ptC As String
+        ptC = CLASSIFER                                                  ' Так передаем в процедуру поиска БД
+        ptC = PathDB(ptC)                                                ' Поиск БД классификатора
+        If ptC.Length = 0 Then Exit Sub
+        cls = sCode.Substring(0, 2)                                      ' Номер класса
+        sRow = sCode.Substring(2).PadRight(4, "x"c)                      ' Код строки
+        strConn = STR_CONN & ptC & STR_CONN_END
+        cn = New OleDbConnection(strConn)                                ' Нить подключения
+        cn.Open()                                                         ' Открыть базу
+        sSQL = "SELECT * FROM " & cls & " WHERE CODE=?;"
+        da = New OleDbDataAdapter
+        da.SelectCommand = New OleDbCommand(sSQL, cn)
+        da.SelectCommand.Parameters.AddWithValue("@CODE", sRow)
+        cb = New OleDbCommandBuilder(da)
+        cb.QuotePrefix = "["
+        cb.QuoteSuffix = "]"
+        ds = New DataSet                                                  ' Создать объект DataSet
+        da.Fill(ds)                                                      ' Заполнить набор данных
+        dt = ds.Tables(0)                                                ' Выбираем нужную таблицу
+        If dt.Rows.Count = 0 Then                                        ' Строки нет - добавляем
+            row = dt.NewRow()
+            row("CODE") = sRow
+            dt.Rows.Add(row)
+        Else
+            row = dt.Rows(0)
+        End If
+        row("DEF") = sDesc                                               ' Описание
+        da.Update(ds)                                                    ' Обновить источник данных
+        cn.Close()                                                       ' Закрыть базу
     End Sub
     '------------------------------------------------------------------------------------------------
     Function RegNumber(ByVal sInde As String, ByVal sFirm As String, ByVal sCode As String, _

@@ -753,11 +753,11 @@ Public Class frmClassifer
     End Sub
 
     ''' <summary>
-    ''' Hide keeps the form instance with its current selection and code, so showing it again
-    ''' resumes where the user left off.
+    ''' Close ends the dialog and gives the input back to the main window, which takes the code
+    ''' from the clipboard.
     ''' </summary>
     Private Sub btnExit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnExit.Click
-        Me.Hide()
+        Me.Close()
     End Sub
 
 
