@@ -13,8 +13,13 @@ Module Common
             MessageBox.Show("Файл описания " & MANUAL_DOC & " не найден", TI, 0, MessageBoxIcon.Information)
             Exit Sub
         End If
-        ' Открыть программой, назначенной в системе
-        Process.Start(Path.GetFullPath(sManual.Replace("\", Path.DirectorySeparatorChar)))
+        sManual = Path.GetFullPath(sManual.Replace("\", Path.DirectorySeparatorChar))
+        ' Открыть программой, назначенной в системе; вне Windows это xdg-open
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            Process.Start("xdg-open", """" & sManual & """")
+        Else
+            Process.Start(sManual)
+        End If
     End Sub
 
 End Module

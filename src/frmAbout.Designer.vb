@@ -56,7 +56,7 @@ Partial Class frmAbout
         Me.MinimizeBox = False
         Me.Name = "frmAbout"
         Me.ShowInTaskbar = False
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = " О программе"
         Me.ResumeLayout(False)
 
