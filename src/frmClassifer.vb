@@ -605,7 +605,7 @@ Public Class frmClassifer
                     If txtBox.Text.Length = 0 Then
                         ReDim Param(9)
                         txtCode.Text = s
-                        txtGroup.Text = ""
+                        txtSubGroup.Text = ""
                         If chkEdit.Checked Then
                             txtBox.BackColor = uc
                         End If

@@ -3,7 +3,7 @@ Public Class ClassiferTests
     <Fact>
     Public Sub Classifier_BuildsTheCode_AndВыходHandsItToTheMainWindow()
         Db.Fresh()
-        Dim classes(), naimClass, code, clip, chain As String
+        Dim classes(), naimClass, emptyPick, code, clip, chain As String
         Using main As New frmRegistrar
             main.Show()
             Db.WhenIdle(Sub()
@@ -12,6 +12,8 @@ Public Class ClassiferTests
                             naimClass = f.txtNaimClass.Text
                             f.txt33.Focus()
                             f.txt44.Focus()
+                            f.txt52.Focus()
+                            emptyPick = f.txtCode.Text & "/" & f.txtGroup.Text
                             f.txt55.Focus()
                             f.txt62.Focus()
                             code = f.txtCode.Text
@@ -23,6 +25,7 @@ Public Class ClassiferTests
             Db.Done()
             Assert.Equal({"25", "30"}, classes)
             Assert.Equal("Детали машин (образец)", naimClass)
+            Assert.Equal("2534/Валы", emptyPick)
             Assert.Equal("253452", code)
             Assert.Equal("253452", clip)
             Assert.Equal("Детали - тела вращения/Валы/Валы ступенчатые/Валы ступенчатые со шпоночным пазом", chain)
