@@ -47,6 +47,8 @@ Public Class frmRegistrar
         If strDB.Length = 0 Then
             MessageBox.Show("Соединение с реестром обозначений не установлено", " Регистратор ЕСКД 3.2", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Application.Exit()
+            ' Exit only asks the message loop to stop; End keeps Load from going on without a register.
+            End
         End If
 
         ' Case-insensitive substring search in the name list: a listed workstation gets code
