@@ -209,12 +209,15 @@ Module WorkWithDB
             MessageBox.Show(exc.Message)
             End
         End Try
-        sSQL = "SELECT " & fld & " FROM SETTS WHERE COMP=?;"
-        da = New OleDbDataAdapter(sSQL, cn)
-        da.SelectCommand.Parameters.AddWithValue("@COMP", If(ComputerName(), ""))
-        ds = New DataSet                                                  ' Создать объект DataSet
-        da.Fill(ds)                                                       ' Заполнить набор данных
-        cn.Close()                                                        ' Закрыть базу
+        Try
+            sSQL = "SELECT " & fld & " FROM SETTS WHERE COMP=?;"
+            da = New OleDbDataAdapter(sSQL, cn)
+            da.SelectCommand.Parameters.AddWithValue("@COMP", If(ComputerName(), ""))
+            ds = New DataSet                                                  ' Создать объект DataSet
+            da.Fill(ds)                                                       ' Заполнить набор данных
+        Finally
+            cn.Close()                                                        ' Закрыть базу
+        End Try
         dt = New DataTable                                                ' Экземпляр таблицы пользователей
         dt = ds.Tables(0)                                                 ' Выбираем нужную таблицу
         ' A computer with no SETTS row reads as "". With several rows only the first counts.
@@ -228,35 +231,38 @@ Module WorkWithDB
         strConn = STR_CONN & ptDB & STR_CONN_END
         cn = New OleDbConnection(strConn)                                 ' Нить подключения
         cn.Open()                                                         ' Открыть базу
-        sSQL = "SELECT * FROM SETTS WHERE COMP=?;"
-        da = New OleDbDataAdapter
-        dt = New DataTable
-        da.SelectCommand = New OleDbCommand(sSQL, cn)
-        da.SelectCommand.Parameters.AddWithValue("@COMP", If(ComputerName(), ""))
-        ' The command builder generates the UPDATE and INSERT from this SELECT. Updating an
-        ' existing row requires SETTS to have a primary key or unique column.
-        cb = New OleDbCommandBuilder(da)
-        cb.QuotePrefix = "["
-        cb.QuoteSuffix = "]"
-        ds = New DataSet                                                  ' Создать объект DataSet
-        da.Fill(ds)                                                      ' Заполнить набор данных
-        dt = ds.Tables(0)                                                ' Выбираем нужную таблицу
-        ' Any row count other than one, including several, appends a new row for this computer.
-        If dt.Rows.Count = 1 Then                                        ' Обновляем информацию
-            row = dt.Rows(0)                                                 ' Строка
-            row.BeginEdit()                                                  ' Начать редактировать строку
-            row(fld) = vlu                                                    ' Основные данные заполнили
-            row.EndEdit()                                                    ' Закончить редактировать строку
-        Else
-            row = dt.NewRow()                                                ' Объект новой строки
-            dt.Rows.Add(row)                                                 ' Добавить строку
-            row.BeginEdit()                                                  ' Начать редактировать строку
-            row(fld) = vlu                                                   ' Основные данные заполнили
-            row("COMP") = ComputerName()                                     ' Текущая ЭВМ
-            row.EndEdit()                                                    ' Закончить редактировать строку
-        End If
-        da.Update(ds)                                                    ' Обновить источник данных
-        cn.Close()                                                       ' Закрыть базу
+        Try
+            sSQL = "SELECT * FROM SETTS WHERE COMP=?;"
+            da = New OleDbDataAdapter
+            dt = New DataTable
+            da.SelectCommand = New OleDbCommand(sSQL, cn)
+            da.SelectCommand.Parameters.AddWithValue("@COMP", If(ComputerName(), ""))
+            ' The command builder generates the UPDATE and INSERT from this SELECT. Updating an
+            ' existing row requires SETTS to have a primary key or unique column.
+            cb = New OleDbCommandBuilder(da)
+            cb.QuotePrefix = "["
+            cb.QuoteSuffix = "]"
+            ds = New DataSet                                                  ' Создать объект DataSet
+            da.Fill(ds)                                                      ' Заполнить набор данных
+            dt = ds.Tables(0)                                                ' Выбираем нужную таблицу
+            ' Any row count other than one, including several, appends a new row for this computer.
+            If dt.Rows.Count = 1 Then                                        ' Обновляем информацию
+                row = dt.Rows(0)                                                 ' Строка
+                row.BeginEdit()                                                  ' Начать редактировать строку
+                row(fld) = vlu                                                    ' Основные данные заполнили
+                row.EndEdit()                                                    ' Закончить редактировать строку
+            Else
+                row = dt.NewRow()                                                ' Объект новой строки
+                dt.Rows.Add(row)                                                 ' Добавить строку
+                row.BeginEdit()                                                  ' Начать редактировать строку
+                row(fld) = vlu                                                   ' Основные данные заполнили
+                row("COMP") = ComputerName()                                     ' Текущая ЭВМ
+                row.EndEdit()                                                    ' Закончить редактировать строку
+            End If
+            da.Update(ds)                                                    ' Обновить источник данных
+        Finally
+            cn.Close()                                                       ' Закрыть базу
+        End Try
     End Sub
     '------------------------------------------------------------------------------------------------
     Function SubClass(ByVal ptDB As String, ByVal subCls As String) As String()
@@ -419,26 +425,29 @@ Module WorkWithDB
         strConn = STR_CONN & ptC & STR_CONN_END
         cn = New OleDbConnection(strConn)                                ' Нить подключения
         cn.Open()                                                         ' Открыть базу
-        sSQL = "SELECT * FROM " & cls & " WHERE CODE=?;"
-        da = New OleDbDataAdapter
-        da.SelectCommand = New OleDbCommand(sSQL, cn)
-        da.SelectCommand.Parameters.AddWithValue("@CODE", sRow)
-        cb = New OleDbCommandBuilder(da)
-        cb.QuotePrefix = "["
-        cb.QuoteSuffix = "]"
-        ds = New DataSet                                                  ' Создать объект DataSet
-        da.Fill(ds)                                                      ' Заполнить набор данных
-        dt = ds.Tables(0)                                                ' Выбираем нужную таблицу
-        If dt.Rows.Count = 0 Then                                        ' Строки нет - добавляем
-            row = dt.NewRow()
-            row("CODE") = sRow
-            dt.Rows.Add(row)
-        Else
-            row = dt.Rows(0)
-        End If
-        row("DEF") = sDesc                                               ' Описание
-        da.Update(ds)                                                    ' Обновить источник данных
-        cn.Close()                                                       ' Закрыть базу
+        Try
+            sSQL = "SELECT * FROM " & cls & " WHERE CODE=?;"
+            da = New OleDbDataAdapter
+            da.SelectCommand = New OleDbCommand(sSQL, cn)
+            da.SelectCommand.Parameters.AddWithValue("@CODE", sRow)
+            cb = New OleDbCommandBuilder(da)
+            cb.QuotePrefix = "["
+            cb.QuoteSuffix = "]"
+            ds = New DataSet                                                  ' Создать объект DataSet
+            da.Fill(ds)                                                      ' Заполнить набор данных
+            dt = ds.Tables(0)                                                ' Выбираем нужную таблицу
+            If dt.Rows.Count = 0 Then                                        ' Строки нет - добавляем
+                row = dt.NewRow()
+                row("CODE") = sRow
+                dt.Rows.Add(row)
+            Else
+                row = dt.Rows(0)
+            End If
+            row("DEF") = sDesc                                               ' Описание
+            da.Update(ds)                                                    ' Обновить источник данных
+        Finally
+            cn.Close()                                                       ' Закрыть базу
+        End Try
     End Sub
     '------------------------------------------------------------------------------------------------
     Function RegNumber(ByVal sInde As String, ByVal sFirm As String, ByVal sCode As String, _
@@ -465,79 +474,82 @@ Module WorkWithDB
         strConn = STR_CONN & ptBase & STR_CONN_END    ' Строка подключения        
         cn = New OleDbConnection(strConn)                                ' Нить подключения
         cn.Open()                                                        ' Открыть базу
-        '-----------------------------------------------------------------------
-        ' Поиск максимального значения регномера
-        '-----------------------------------------------------------------------
-        sSQL = "SELECT MAX(NUMB) FROM REGISTRY WHERE CODE=?;"  ' Строка запроса
-        ' Numbers are counted separately for each classifier code.
-        da = New OleDbDataAdapter(sSQL, cn)
-        da.SelectCommand.Parameters.AddWithValue("@CODE", If(sCode, ""))
-        ds = New DataSet                                    ' Создать объект DataSet
-        da.Fill(ds, "MaxRegNum")
-        dt = ds.Tables("MaxRegNum")
         Try
-            sNumb = dt.Rows(0).Item(0).ToString  ' Строковое значение максимального регномера
-            ' With no rows for this code, MAX gives Null, which becomes "", and CInt then throws.
-            ' The same happens for any non-numeric maximum.
-            intNumb = CInt(sNumb)                ' В число
-            intNumb += 1                         ' Увеличиваем на единицу
-            sNumb = intNumb.ToString             ' Опять строка
-            ' Выравнивание нулями
-            Select Case sNumb.Length
-                ' Padding to three digits: 7 becomes "007" and 42 becomes "042". Values of 1000
-                ' and above stay unpadded.
-                Case 1 : sNumb = "00" & sNumb
-                Case 2 : sNumb = "0" & sNumb
-            End Select
-        Catch exc As Exception
-            ' Any failure above restarts numbering for this code at "001".
-            sNumb = "001"                     ' Первый номер - в базике нет документов
+            '-----------------------------------------------------------------------
+            ' Поиск максимального значения регномера
+            '-----------------------------------------------------------------------
+            sSQL = "SELECT MAX(NUMB) FROM REGISTRY WHERE CODE=?;"  ' Строка запроса
+            ' Numbers are counted separately for each classifier code.
+            da = New OleDbDataAdapter(sSQL, cn)
+            da.SelectCommand.Parameters.AddWithValue("@CODE", If(sCode, ""))
+            ds = New DataSet                                    ' Создать объект DataSet
+            da.Fill(ds, "MaxRegNum")
+            dt = ds.Tables("MaxRegNum")
+            Try
+                sNumb = dt.Rows(0).Item(0).ToString  ' Строковое значение максимального регномера
+                ' With no rows for this code, MAX gives Null, which becomes "", and CInt then throws.
+                ' The same happens for any non-numeric maximum.
+                intNumb = CInt(sNumb)                ' В число
+                intNumb += 1                         ' Увеличиваем на единицу
+                sNumb = intNumb.ToString             ' Опять строка
+                ' Выравнивание нулями
+                Select Case sNumb.Length
+                    ' Padding to three digits: 7 becomes "007" and 42 becomes "042". Values of 1000
+                    ' and above stay unpadded.
+                    Case 1 : sNumb = "00" & sNumb
+                    Case 2 : sNumb = "0" & sNumb
+                End Select
+            Catch exc As Exception
+                ' Any failure above restarts numbering for this code at "001".
+                sNumb = "001"                     ' Первый номер - в базике нет документов
+            End Try
+            '-----------------------------------------------------------------------
+            ' Создание основных данных - данных о строке таблицы REGISTRY
+            '-----------------------------------------------------------------------
+            da = New OleDbDataAdapter
+            ' All of REGISTRY is loaded so the adapter knows the table schema for the command builder.
+            ' Only the added row is written back.
+            da.SelectCommand = New OleDbCommand("SELECT * FROM REGISTRY", cn)
+            cb = New OleDbCommandBuilder(da)
+            ' Brackets quote every column name, including USER and DATA.
+            cb.QuotePrefix = "["
+            cb.QuoteSuffix = "]"
+
+            ds = New DataSet                                         ' Создать объект DataSet
+            da.Fill(ds)                                              ' Заполнить набор данных
+            dt = ds.Tables(0)                                        ' Выбираем нужную таблицу
+
+            row = dt.NewRow()        ' Объект новой строки
+            ' The row is added before it is filled, so it stays in the Added state and Update turns it
+            ' into an INSERT.
+            dt.Rows.Add(row)         ' Добавить строку
+
+            row.BeginEdit()          ' Начать редактировать строку
+            row("INDE") = sInde
+            row("FIRM") = sFirm
+            row("CODE") = sCode
+            row("NUMB") = sNumb
+            row("NAIM") = sNaim
+            row("DESI") = sDesi
+            row("DATA") = sDate
+            row("PRIM") = sPrim
+            row("COMP") = sComp
+            row("USER") = sUser
+            row.EndEdit()           ' Закончить редактировать строку
+
+            ' Only rows in the Added state produce commands here, so exactly one INSERT is sent.
+            da.Update(ds)           ' Обновить источник данных
+            '-----------------------------------------------------------------------
+            ' Смотрим - заполнилось ли поле регномер у данной строки
+            '-----------------------------------------------------------------------
+            sSQL = "SELECT MAX(NUMB) FROM REGISTRY WHERE CODE=?;"  ' Строка запроса
+            da = New OleDbDataAdapter(sSQL, cn)
+            da.SelectCommand.Parameters.AddWithValue("@CODE", If(sCode, ""))
+            ' The maximum is read back after the insert and returned instead of sNumb.
+            da.Fill(ds, "MaxRegNum")
+        Finally
+            cn.Close()
         End Try
-        '-----------------------------------------------------------------------
-        ' Создание основных данных - данных о строке таблицы REGISTRY
-        '-----------------------------------------------------------------------
-        da = New OleDbDataAdapter
-        ' All of REGISTRY is loaded so the adapter knows the table schema for the command builder.
-        ' Only the added row is written back.
-        da.SelectCommand = New OleDbCommand("SELECT * FROM REGISTRY", cn)
-        cb = New OleDbCommandBuilder(da)
-        ' Brackets quote every column name, including USER and DATA.
-        cb.QuotePrefix = "["
-        cb.QuoteSuffix = "]"
-
-        ds = New DataSet                                         ' Создать объект DataSet
-        da.Fill(ds)                                              ' Заполнить набор данных
-        dt = ds.Tables(0)                                        ' Выбираем нужную таблицу
-
-        row = dt.NewRow()        ' Объект новой строки
-        ' The row is added before it is filled, so it stays in the Added state and Update turns it
-        ' into an INSERT.
-        dt.Rows.Add(row)         ' Добавить строку
-
-        row.BeginEdit()          ' Начать редактировать строку
-        row("INDE") = sInde
-        row("FIRM") = sFirm
-        row("CODE") = sCode
-        row("NUMB") = sNumb
-        row("NAIM") = sNaim
-        row("DESI") = sDesi
-        row("DATA") = sDate
-        row("PRIM") = sPrim
-        row("COMP") = sComp
-        row("USER") = sUser
-        row.EndEdit()           ' Закончить редактировать строку
-
-        ' Only rows in the Added state produce commands here, so exactly one INSERT is sent.
-        da.Update(ds)           ' Обновить источник данных
-        '-----------------------------------------------------------------------
-        ' Смотрим - заполнилось ли поле регномер у данной строки
-        '-----------------------------------------------------------------------
-        sSQL = "SELECT MAX(NUMB) FROM REGISTRY WHERE CODE=?;"  ' Строка запроса
-        da = New OleDbDataAdapter(sSQL, cn)
-        da.SelectCommand.Parameters.AddWithValue("@CODE", If(sCode, ""))
-        ' The maximum is read back after the insert and returned instead of sNumb.
-        da.Fill(ds, "MaxRegNum")
-        cn.Close()
         dt = ds.Tables("MaxRegNum")
         Try
             RegNumber = dt.Rows(0).Item(0).ToString

@@ -61,6 +61,8 @@ Public Class ClassiferTests
         Assert.Equal("Валы со шлицами", Db.Scalar(Db.ClassiferFile, "SELECT DEF FROM [25] WHERE CODE='3452'"))
         Assert.Equal("Оси", Db.Scalar(Db.ClassiferFile, "SELECT DEF FROM [25] WHERE CODE='37xx'"))
         Assert.Equal(9L, Db.Scalar(Db.ClassiferFile, "SELECT COUNT(*) FROM [25]"))
+        Assert.ThrowsAny(Of Exception)(Sub() ClassiferEdit("993", "Нет такого класса"))
+        Assert.Equal(ConnectionState.Closed, cn.Inner.State)
     End Sub
 
     <Fact>
