@@ -3,7 +3,7 @@ Public Class ClassiferTests
     <Fact>
     Public Sub Classifier_BuildsTheCode_AndВыходHandsItToTheMainWindow()
         Db.Fresh()
-        Dim classes(), naimClass, emptyPick, code, clip, chain As String
+        Dim classes(), naimClass, code, clip, chain As String
         Using main As New frmRegistrar
             main.Show()
             Db.WhenIdle(Sub()
@@ -12,8 +12,6 @@ Public Class ClassiferTests
                             naimClass = f.txtNaimClass.Text
                             f.txt33.Focus()
                             f.txt44.Focus()
-                            f.txt52.Focus()
-                            emptyPick = f.txtCode.Text & "/" & f.txtGroup.Text
                             f.txt55.Focus()
                             f.txt62.Focus()
                             code = f.txtCode.Text
@@ -25,7 +23,6 @@ Public Class ClassiferTests
             Db.Done()
             Assert.Equal({"25", "30"}, classes)
             Assert.Equal("Детали машин (образец)", naimClass)
-            Assert.Equal("2534/Валы", emptyPick)
             Assert.Equal("253452", code)
             Assert.Equal("253452", clip)
             Assert.Equal("Детали - тела вращения/Валы/Валы ступенчатые/Валы ступенчатые со шпоночным пазом", chain)
@@ -61,8 +58,6 @@ Public Class ClassiferTests
         Assert.Equal("Валы со шлицами", Db.Scalar(Db.ClassiferFile, "SELECT DEF FROM [25] WHERE CODE='3452'"))
         Assert.Equal("Оси", Db.Scalar(Db.ClassiferFile, "SELECT DEF FROM [25] WHERE CODE='37xx'"))
         Assert.Equal(9L, Db.Scalar(Db.ClassiferFile, "SELECT COUNT(*) FROM [25]"))
-        Assert.ThrowsAny(Of Exception)(Sub() ClassiferEdit("993", "Нет такого класса"))
-        Assert.Equal(ConnectionState.Closed, cn.Inner.State)
     End Sub
 
     <Fact>

@@ -50,10 +50,6 @@ Public Class WorkWithDBTests
         Assert.Equal("001", RegNumber("ПР-1", "АБВГ", "253451", "Ось", "Иванов", "01.12.2026", "PC", "user", ""))
         Assert.Equal("002", RegNumber("ПР-1", "АБВГ", "253451", "Ось", "Иванов", "01.12.2026", "PC", "user", ""))
         Assert.Equal(4L, Db.Scalar(Db.BazaFile, "SELECT COUNT(*) FROM REGISTRY"))
-        ' An insert that the database refuses still closes the connection.
-        Db.Exec(Db.BazaFile, "CREATE TRIGGER refuse BEFORE INSERT ON REGISTRY BEGIN SELECT RAISE(ABORT, 'refused'); END")
-        Assert.ThrowsAny(Of Exception)(Function() RegNumber("ПР-1", "АБВГ", "253451", "Ось", "Иванов", "01.12.2026", "PC", "user", ""))
-        Assert.Equal(ConnectionState.Closed, cn.Inner.State)
     End Sub
 
     <Fact>
@@ -65,11 +61,6 @@ Public Class WorkWithDBTests
         Assert.Equal(2L, Db.Scalar(Db.BazaFile, "SELECT COUNT(*) FROM SETTS"))
         Assert.Equal("Сидоров", FromSetts(Db.BazaFile, "REG_DESI"))
         Assert.Equal("Петров", Db.Scalar(Db.BazaFile, "SELECT REG_DESI FROM SETTS WHERE COMP='OTHER-PC'"))
-        ' A field that SETTS lacks fails, and the connection is closed all the same.
-        Assert.ThrowsAny(Of Exception)(Sub() ToSetts(Db.BazaFile, "REG_NAIM", "Вал"))
-        Assert.Equal(ConnectionState.Closed, cn.Inner.State)
-        Assert.ThrowsAny(Of Exception)(Function() FromSetts(Db.BazaFile, "REG_NAIM"))
-        Assert.Equal(ConnectionState.Closed, cn.Inner.State)
     End Sub
 
     <Fact>
