@@ -60,7 +60,7 @@ Module WorkWithDB
     '------------------------------------------------------------------------------------------------
     Function PathDB(Optional ByRef nameDB As String = "") As String   ' Поиск места расположения БД
         ' nameDB - имя БД, которую нужно найти
-        Dim pathAp, nextP, pathMe, foldDATA As String     ' Переменные пути к ПО, базе и возвращаемого результата
+        Dim nextP, pathMe, foldDATA As String     ' Переменные пути к ПО, базе и возвращаемого результата
         ' Search order with no name given: BAZA next to the executable, then DATABASE next to it,
         ' then DATABASE in the DATA folder. BAZA is never sought in DATA.
         pathMe = StartupPath & "\"                     ' Папка, где находится исполняемый файл
@@ -79,7 +79,6 @@ Module WorkWithDB
             foldDATA = ""
         Loop Until nextP Like "*\..\..\..\..\*"              ' выходить, если нет папки DATA
         PathDB = ""   ' Результат
-        Dim myP As String = pathMe                                ' Место расположения исполняемого файла
         ' nameDB is ByRef, so the caller receives the name of the database actually found.
         If nameDB.Length = 0 Then                          ' БД не задана
             ' When both files lie next to the executable, the test database wins over the working
@@ -140,7 +139,7 @@ Module WorkWithDB
         ' Составляем список номеров всех классов, внесенных в классификатор
 
         Dim slct() As String, row As DataRow
-        Dim a, numCls, ptC, tCls As String
+        Dim numCls, ptC, tCls As String
         Dim i As Integer
         ' A variable is passed because PathDB rewrites its ByRef argument.
         numCls = CLASSIFER             ' Так передаем в процедуру поиска БД
@@ -218,7 +217,6 @@ Module WorkWithDB
         Finally
             cn.Close()                                                        ' Закрыть базу
         End Try
-        dt = New DataTable                                                ' Экземпляр таблицы пользователей
         dt = ds.Tables(0)                                                 ' Выбираем нужную таблицу
         ' A computer with no SETTS row reads as "". With several rows only the first counts.
         If dt.Rows.Count = 0 Then Return ""
@@ -234,7 +232,6 @@ Module WorkWithDB
         Try
             sSQL = "SELECT * FROM SETTS WHERE COMP=?;"
             da = New OleDbDataAdapter
-            dt = New DataTable
             da.SelectCommand = New OleDbCommand(sSQL, cn)
             da.SelectCommand.Parameters.AddWithValue("@COMP", If(ComputerName(), ""))
             ' The command builder generates the UPDATE and INSERT from this SELECT. Updating an
@@ -268,7 +265,7 @@ Module WorkWithDB
     Function SubClass(ByVal ptDB As String, ByVal subCls As String) As String()
 
         ' Функция выбора подкласса из классификатора по названию подкласса
-        Dim CODE, cls As String, br As Integer
+        Dim cls As String, br As Integer
         Dim rms(9) As String, row As DataRow
         Dim da As OleDbDataAdapter, ds As DataSet, dt As DataTable
 
@@ -305,7 +302,7 @@ Module WorkWithDB
 
         ' Функция выбора группы подкласса классификатора по названию группы
 
-        Dim CODE, cls, br As String
+        Dim cls, br As String
         Dim rms(9) As String, row As DataRow
         Dim da As OleDbDataAdapter, ds As DataSet, dt As DataTable
         cls = subCls.Substring(0, 2)                                    ' Номер класса

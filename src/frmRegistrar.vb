@@ -283,8 +283,6 @@ Public Class frmRegistrar
         ' registration here.
         If Me.txtCode.ForeColor.Name Like "Red" Then Exit Sub
 
-        Dim frmTime As New System.DateTime
-
         Dim firm As String = WorkWithDB.usern
         Dim code As String = Me.txtCode.Text
         Dim inde As String = Me.txtInde.Text
@@ -409,15 +407,13 @@ Public Class frmRegistrar
                 arrTemp = WorkWithDB.ExtractFromField(ptDB, "REGISTRY", "CODE")
         End Select
 
-        Dim combos As ComboBox
-        combos = Me.cmbFloat
-        combos.Items.Clear()
+        Me.cmbFloat.Items.Clear()
         For lbFirst = 0 To UBound(arrTemp)
-            combos.Items.Add(arrTemp(lbFirst))
+            Me.cmbFloat.Items.Add(arrTemp(lbFirst))
         Next
         ' The combo is laid over the field and takes focus, so the pick list replaces the field
         ' until it is left.
-        With combos
+        With Me.cmbFloat
             .Width = txtCntr.Width
             .Top = txtCntr.Top
             .Left = txtCntr.Left
