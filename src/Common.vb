@@ -10,7 +10,7 @@ Module Common
         ' Файл описания ищется так же, как базы данных: рядом с программой, затем в папке DATA
         Dim sManual As String = PathDB(MANUAL_DOC)
         If sManual.Length = 0 Then
-            MessageBox.Show("Файл описания " & MANUAL_DOC & " не найден", TI, 0, MessageBoxIcon.Information)
+            MessageBox.Show("Файл описания " & MANUAL_DOC & " не найден", TI, MessageBoxButtons.OK, MessageBoxIcon.Information)
             Exit Sub
         End If
         sManual = Path.GetFullPath(sManual.Replace("\", Path.DirectorySeparatorChar))

@@ -55,7 +55,7 @@ Module WorkWithDB
         sDBLocationFromINI = sGetINI(sINIFile, "Registrar", "DBLocation", "")
         ' The empty result is still returned after the message, so callers must test its length.
         If sDBLocationFromINI.Length = 0 Then _
-            MessageBox.Show("В файле Registrar.ini нет пути к базе данных", TI, 0, MessageBoxIcon.Information)
+            MessageBox.Show("В файле Registrar.ini нет пути к базе данных", TI, MessageBoxButtons.OK, MessageBoxIcon.Information)
     End Function
     '------------------------------------------------------------------------------------------------
     Function PathDB(Optional ByRef nameDB As String = "") As String   ' Поиск места расположения БД

@@ -24,10 +24,10 @@ Public Class frmClassifer
 
         ' An empty path from PathDB is treated as a missing connection to the register, and the
         ' user is told before the application is asked to exit.
-        Dim ptDB As String = WorkWithDB.PathDB("CLASSIFER.mdb")
+        Dim ptDB As String = WorkWithDB.PathDB(WorkWithDB.CLASSIFER)
         If ptDB.Length = 0 Then
             MessageBox.Show("Соединение с реестром обозначений не установлено", _
-            " Регистратор ЕСКД 3.2", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            WorkWithDB.TI, MessageBoxButtons.OK, MessageBoxIcon.Information)
             Application.Exit()
         End If
 
@@ -60,11 +60,11 @@ Public Class frmClassifer
 
         'Передача выбранного кода
         txtCode.Text = txtCodeC
-        ptDB = WorkWithDB.PathDB("CLASSIFER.mdb")
+        ptDB = WorkWithDB.PathDB(WorkWithDB.CLASSIFER)
         txtNaimClass.Text = WorkWithDB.NaimClass(ptDB, txtCodeC)
 
         Cleaning()
-        ptDB = WorkWithDB.PathDB("CLASSIFER.mdb")
+        ptDB = WorkWithDB.PathDB(WorkWithDB.CLASSIFER)
         Param = WorkWithDB.SubClass(ptDB, txtCodeC)
         txt30.Text = IIf(Not Param(0) Is Nothing, Param(0), "")
         txt31.Text = IIf(Not Param(1) Is Nothing, Param(1), "")
@@ -438,7 +438,7 @@ Public Class frmClassifer
         With Me
             ' The database path is looked up again on every focus change, rather than being held
             ' from load.
-            ptDB = WorkWithDB.PathDB("CLASSIFER.mdb")
+            ptDB = WorkWithDB.PathDB(WorkWithDB.CLASSIFER)
 
             Select Case True
                 ' The Like patterns route on the box name, where # matches one digit. Together

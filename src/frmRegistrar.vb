@@ -41,11 +41,11 @@ Public Class frmRegistrar
         With Me
             .Height = FRM_H1
             .CenterToScreen()
-            .Text = " Регистратор ЕСКД 3.2"
+            .Text = TI
         End With
 
         If strDB.Length = 0 Then
-            MessageBox.Show("Соединение с реестром обозначений не установлено", " Регистратор ЕСКД 3.2", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show("Соединение с реестром обозначений не установлено", TI, MessageBoxButtons.OK, MessageBoxIcon.Information)
             Application.Exit()
             ' Exit only asks the message loop to stop; End keeps Load from going on without a register.
             End
@@ -111,9 +111,9 @@ Public Class frmRegistrar
     End Sub
 
     Protected Sub itmClassifer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles itmClassifer.Click
-        Me.ptDB = PathDB("CLASSIFER.mdb")
+        Me.ptDB = PathDB(CLASSIFER)
         If ptDB.Length = 0 Then
-            MessageBox.Show("Классификатор ЕСКД не доступен", " Регистратор ЕСКД 3.2", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show("Классификатор ЕСКД не доступен", TI, MessageBoxButtons.OK, MessageBoxIcon.Information)
             Exit Sub
         End If
 
@@ -352,11 +352,11 @@ Public Class frmRegistrar
                     '
                     System.IO.File.Copy(ptDB, TargetFileName)
                 Else
-                    MessageBox.Show("Папка для создания резервной копии реестра не доступна", " Регистратор ЕСКД 3.2", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    MessageBox.Show("Папка для создания резервной копии реестра не доступна", TI, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 End If
 
             Else
-                MessageBox.Show("Папка для создания резервной копии реестра не доступна", " Регистратор ЕСКД 3.2", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                MessageBox.Show("Папка для создания резервной копии реестра не доступна", TI, MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
 
         ElseIf btnReg.Text = "Снова" Then
