@@ -420,7 +420,7 @@ Public Class frmClassifer
     ''' </summary>
     Private Sub TextBoxGotFocus(ByRef txtBox As TextBox)
         Dim p, s, g, t, strClassT, txtBoxName As String
-        Dim uc, ugp, tp As Color
+        Dim colorSel, colorWin, tp As Color
         Dim TextBoxCntrl As TextBox
         Dim Param() As String
 
@@ -428,9 +428,9 @@ Public Class frmClassifer
         s = ""
         g = ""
         t = ""
-        uc = Color.FromName(COLOR_SEL)
-        ' ugp is the unselected background. Only uc marks a selection.
-        ugp = Color.FromName(COLOR_WIN)
+        colorSel = Color.FromName(COLOR_SEL)
+        ' Only colorSel marks a selection.
+        colorWin = Color.FromName(COLOR_WIN)
         strClassT = cmbClass.Text
 
         txtBoxName = txtBox.Name
@@ -450,23 +450,23 @@ Public Class frmClassifer
                     ' emptied, because their contents belonged to the old subclass.
                     For Each TextBoxCntrl In Panel1.Controls
                         With TextBoxCntrl
-                            .BackColor = ugp
+                            .BackColor = colorWin
                         End With
                     Next
                     For Each TextBoxCntrl In Panel2.Controls
                         With TextBoxCntrl
-                            .BackColor = ugp
+                            .BackColor = colorWin
                         End With
                     Next
                     For Each TextBoxCntrl In Panel3.Controls
                         With TextBoxCntrl
-                            .BackColor = ugp
+                            .BackColor = colorWin
                             .Clear()
                         End With
                     Next
                     For Each TextBoxCntrl In Panel4.Controls
                         With TextBoxCntrl
-                            .BackColor = ugp
+                            .BackColor = colorWin
                             .Clear()
                         End With
                     Next
@@ -496,7 +496,7 @@ Public Class frmClassifer
                         ' In edit mode an empty box is still highlighted, so its column keeps a
                         ' selection while it is being filled in.
                         If chkEdit.Checked Then
-                            txtBox.BackColor = uc
+                            txtBox.BackColor = colorSel
                         End If
                     Else
                         ' Substring(4, 1) takes the fifth character of names like "txt32", which
@@ -504,7 +504,7 @@ Public Class frmClassifer
                         ' changes the digit taken.
                         p = strClassT + txtBoxName.Substring(4, 1)
                         Param = WorkWithDB.Groups(ptDB, p)
-                        txtBox.BackColor = uc
+                        txtBox.BackColor = colorSel
                         txtCode.Text = p
                     End If
                     txtGroup.Text = ""
@@ -536,17 +536,17 @@ Public Class frmClassifer
                         End If
                     Next
                     For Each TextBoxCntrl In Panel2.Controls
-                        TextBoxCntrl.BackColor = ugp
+                        TextBoxCntrl.BackColor = colorWin
                         TextBoxCntrl.ScrollBars = ScrollBars.None
                     Next
                     For Each TextBoxCntrl In Panel3.Controls
-                        TextBoxCntrl.BackColor = ugp
+                        TextBoxCntrl.BackColor = colorWin
                         TextBoxCntrl.ScrollBars = ScrollBars.None
                     Next
                     ' Only the type column is emptied. The subgroup column is refilled from Param
                     ' just below, so its old text does not need clearing.
                     For Each TextBoxCntrl In Panel4.Controls
-                        TextBoxCntrl.BackColor = ugp
+                        TextBoxCntrl.BackColor = colorWin
                         TextBoxCntrl.ScrollBars = ScrollBars.None
                         TextBoxCntrl.Clear()
                     Next
@@ -554,14 +554,14 @@ Public Class frmClassifer
                         ReDim Param(9)
                         txtCode.Text = p
                         If chkEdit.Checked Then
-                            txtBox.BackColor = uc
+                            txtBox.BackColor = colorSel
                         End If
                     Else
                         ' For example, p = 122 with txt45 focused gives s = 1225, which is used
                         ' both as the lookup key for subgroups and as the displayed code.
                         s = p + txtBox.Name.Substring(4, 1)
                         Param = WorkWithDB.SubGroups(ptDB, s)
-                        txtBox.BackColor = uc
+                        txtBox.BackColor = colorSel
                         txtCode.Text = s
                     End If
                     txtSubGroup.Text = ""
@@ -597,24 +597,24 @@ Public Class frmClassifer
                     ' Here the subgroup and type columns lose their highlight only. The type boxes
                     ' are overwritten from Param below.
                     For Each TextBoxCntrl In Panel3.Controls
-                        TextBoxCntrl.BackColor = ugp
+                        TextBoxCntrl.BackColor = colorWin
                     Next
                     For Each TextBoxCntrl In Panel4.Controls
-                        TextBoxCntrl.BackColor = ugp
+                        TextBoxCntrl.BackColor = colorWin
                     Next
                     If txtBox.Text.Length = 0 Then
                         ReDim Param(9)
                         txtCode.Text = s
                         txtSubGroup.Text = ""
                         If chkEdit.Checked Then
-                            txtBox.BackColor = uc
+                            txtBox.BackColor = colorSel
                         End If
                     Else
                         ' For example, s = 1225 with txt51 focused gives g = 12251. Adding one
                         ' more digit from the type column completes the six characters.
                         g = s + txtBox.Name.Substring(4, 1)
                         Param = WorkWithDB.Types(ptDB, g)
-                        txtBox.BackColor = uc
+                        txtBox.BackColor = colorSel
                         txtCode.Text = g
                     End If
                     txtType.Text = ""
@@ -655,15 +655,15 @@ Public Class frmClassifer
                     ' the database is not queried.
                     t = g + txtBoxName.Substring(4, 1)
                     For Each TextBoxCntrl In Panel4.Controls
-                        TextBoxCntrl.BackColor = ugp
+                        TextBoxCntrl.BackColor = colorWin
                     Next
                     If txtBox.Text.Length = 0 Then
                         txtCode.Text = g
                         If chkEdit.Checked Then
-                            txtBox.BackColor = uc
+                            txtBox.BackColor = colorSel
                         End If
                     Else
-                        txtBox.BackColor = uc
+                        txtBox.BackColor = colorSel
                         txtCode.Text = t
                     End If
                     txtType.Text = txtBox.Text
