@@ -25,7 +25,7 @@ Module WorkWithDB
     Public dt As DataTable                                             ' Набор таблиц
     Public row As DataRow                                              ' ОДНА строка таблицы
     Public cb As OleDbCommandBuilder                                   ' Строитель запросов
-    Public usern As String                                             ' Имя пользователя
+    Public firmCode As String                                          ' Код организации
 
     Public sSQL As String                                              ' SQL-запрос
     Public strConn As String                                           ' Строка подключения

@@ -34,9 +34,9 @@ Public Class frmRegistrar
 
     End Sub
 
-    Sub frmClassreg_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
-        Dim strComp As String = ""
-        Dim strDB As String = PathDB(strComp)
+    Sub frmRegistrar_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
+        Dim strNameDB As String = ""
+        Dim strDB As String = PathDB(strNameDB)
 
         With Me
             .Height = FRM_H1
@@ -59,7 +59,7 @@ Public Class frmRegistrar
             Me.txtFirm.Text = "АБВГ"
         End If
         ' btnReg_Click takes the organization code from here, not from txtFirm.
-        WorkWithDB.usern = Me.txtFirm.Text
+        WorkWithDB.firmCode = Me.txtFirm.Text
 
         ' Restores the surname saved by txtDesi_Leave under "REG_DESI".
         Me.txtDesi.Text = WorkWithDB.FromSetts(strDB, "REG_DESI")
@@ -283,7 +283,7 @@ Public Class frmRegistrar
         ' registration here.
         If Me.txtCode.ForeColor.Name Like "Red" Then Exit Sub
 
-        Dim firm As String = WorkWithDB.usern
+        Dim firm As String = WorkWithDB.firmCode
         Dim code As String = Me.txtCode.Text
         Dim inde As String = Me.txtInde.Text
         Dim naim As String = Me.txtNaim.Text
